@@ -143,8 +143,8 @@ Public Class Form1
     Public Sub Regel_Zoek()
         ' Each of the nine cells gets a 9-character slot padded with "_". A digit that appears
         ' once in the whole string is a candidate for one cell only.
-        Dim S As String = ""
         For Each R As DataGridViewRow In DG1.Rows
+            Dim S As String = ""
             For i = 1 To 81
                 S = S & "_"
             Next
@@ -174,11 +174,11 @@ Public Class Form1
         Next
     End Sub
     Public Sub Kolom_Zoek()
-        Dim S As String = ""
         ' Aanvangsrij is the column being scanned, and slots are laid out by row index.
         Dim Aanvangsrij As Integer = 0
         Dim p As Integer
         Do
+            Dim S As String = ""
             For i = 1 To 90
                 S = S & "_"
             Next
@@ -227,7 +227,7 @@ Public Class Form1
                 Kolom = S.IndexOf(i) Mod 27
                 Rij = S.IndexOf(i) - Kolom
                 Rij = Rij / 27
-                Kolom = Kolom / 9
+                Kolom = Kolom \ 9
                 DG1.Rows(Kolom + x1).Cells(Rij + x2).Value = i
                 If DG1.Rows(Kolom + x1).Cells(Rij + x2).Tag <> "1" Then
 
