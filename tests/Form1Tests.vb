@@ -17,26 +17,12 @@ Public Class Form1Tests
         DG1.EndEdit()
     End Sub
 
-    ' Givens row by row, "." for an empty cell.
-    Sub TypPuzzel(ByVal Givens As String)
-        For I = 0 To 80
-            If Givens(I) <> "." Then Typ(I \ 9, I Mod 9, Givens(I))
-        Next
-    End Sub
-
     Sub Bereken()
         CType(F.Controls("Button1"), Button).PerformClick()
     End Sub
 
     Function Waarde(ByVal R As Integer, ByVal C As Integer) As String
         Return DG1.Rows(R).Cells(C).Value.ToString
-    End Function
-
-    Function Rooster() As String
-        Rooster = ""
-        For I = 0 To 80
-            Rooster = Rooster & Waarde(I \ 9, I Mod 9)
-        Next
     End Function
 
     Function Groen() As Integer
@@ -75,14 +61,21 @@ Public Class Form1Tests
 
     <Fact>
     Sub BerekenSettlesAPuzzleOneClickAtATime()
-        TypPuzzel("....5.678..9..7....8.....4.5..6....28....1....9...3.8..3..1.9...4...5.1.7...6....")
+        ' Givens row by row, "." for an empty cell.
+        Dim Givens = "....5.678..9..7....8.....4.5..6....28....1....9...3.8..3..1.9...4...5.1.7...6...."
+        For I = 0 To 80
+            If Givens(I) <> "." Then Typ(I \ 9, I Mod 9, Givens(I))
+        Next
         Bereken()
         Assert.Equal(1, Groen())
         For Klik = 1 To 81
             Bereken()
             If Groen() = 0 Then Exit For
         Next
-        Assert.Equal("421359678659487321387126549573648192864291753192573486238714965946835217715962834", Rooster())
+        Dim Oplossing = "421359678659487321387126549573648192864291753192573486238714965946835217715962834"
+        For I = 0 To 80
+            Assert.Equal(Oplossing(I).ToString, Waarde(I \ 9, I Mod 9))
+        Next
     End Sub
 
     <Fact>
