@@ -228,9 +228,8 @@ Public Class Form1
                 Rij = S.IndexOf(i) - Kolom
                 Rij = Rij / 27
                 Kolom = Kolom \ 9
-                DG1.Rows(Kolom + x1).Cells(Rij + x2).Value = i
                 If DG1.Rows(Kolom + x1).Cells(Rij + x2).Tag <> "1" Then
-
+                    DG1.Rows(Kolom + x1).Cells(Rij + x2).Value = i
                     DG1.Rows(Kolom + x1).Cells(Rij + x2).Style.BackColor = Color.Green
                     DG1.Rows(Kolom + x1).Cells(Rij + x2).Tag = "2"
                     Fnd = True

@@ -135,6 +135,15 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Sub TheBoxSearchLeavesAGivenAlone()
+        ' A mistyped puzzle: row 0 and 1 hold a 9 outside the first box, row 2 of it is full.
+        Typ(0, 0, "4") : Typ(0, 3, "9") : Typ(1, 6, "9")
+        Typ(2, 0, "1") : Typ(2, 1, "2") : Typ(2, 2, "3")
+        Bereken()
+        Assert.Equal("4", Waarde(0, 0))
+    End Sub
+
+    <Fact>
     Sub NakedPairsAreStruckFromTheirRowAndColumn()
         Typ(0, 0, "12") : Typ(0, 1, "12")
         Typ(3, 8, "34") : Typ(4, 8, "34")
