@@ -221,17 +221,16 @@ Public Class Form1
         Next
         For i = 1 To 9
             If S.LastIndexOf(i) = S.IndexOf(i) Then
-                ' Here Rij ends up as the column offset and Kolom as the row offset. For example
-                ' position 58 gives 58 Mod 27 = 4, then (58 - 4) / 27 = 2, so the cell is in
-                ' column x2 + 2.
-                Kolom = S.IndexOf(i) Mod 27
-                Rij = S.IndexOf(i) - Kolom
-                Rij = Rij / 27
-                Kolom = Kolom \ 9
-                If DG1.Rows(Kolom + x1).Cells(Rij + x2).Tag <> "1" Then
-                    DG1.Rows(Kolom + x1).Cells(Rij + x2).Value = i
-                    DG1.Rows(Kolom + x1).Cells(Rij + x2).Style.BackColor = Color.Green
-                    DG1.Rows(Kolom + x1).Cells(Rij + x2).Tag = "2"
+                ' For example position 58 gives 58 Mod 27 = 4, then (58 - 4) / 27 = 2, so the
+                ' cell is in column x2 + 2.
+                Rij = S.IndexOf(i) Mod 27
+                Kolom = S.IndexOf(i) - Rij
+                Kolom = Kolom / 27
+                Rij = Rij \ 9
+                If DG1.Rows(Rij + x1).Cells(Kolom + x2).Tag <> "1" Then
+                    DG1.Rows(Rij + x1).Cells(Kolom + x2).Value = i
+                    DG1.Rows(Rij + x1).Cells(Kolom + x2).Style.BackColor = Color.Green
+                    DG1.Rows(Rij + x1).Cells(Kolom + x2).Tag = "2"
                     Fnd = True
                     Exit Sub
                 End If
