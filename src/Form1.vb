@@ -174,8 +174,8 @@ Public Class Form1
         Next
     End Sub
     Public Sub Kolom_Zoek()
-        ' Aanvangsrij is the column being scanned, and slots are laid out by row index.
-        Dim Aanvangsrij As Integer = 0
+        ' Slots are laid out by row index, one column at a time.
+        Dim Kolomnummer As Integer = 0
         Dim p As Integer
         Do
             Dim S As String = ""
@@ -183,7 +183,7 @@ Public Class Form1
                 S = S & "_"
             Next
             For Each R As DataGridViewRow In DG1.Rows
-                Dim cell As DataGridViewCell = R.Cells(Aanvangsrij)
+                Dim cell As DataGridViewCell = R.Cells(Kolomnummer)
                 Mid(S, R.Index * 9 + 1, 9) = cell.Value
             Next
             For i = 1 To 9
@@ -191,7 +191,7 @@ Public Class Form1
                     p = S.IndexOf(i) Mod 9
                     p = S.IndexOf(i) - p
                     p = p / 9
-                    Dim cell As DataGridViewCell = DG1.Rows(p).Cells(Aanvangsrij)
+                    Dim cell As DataGridViewCell = DG1.Rows(p).Cells(Kolomnummer)
                     If cell.Tag <> "1" Then
                         cell.Value = i
                         cell.Style.BackColor = Color.Green
@@ -201,8 +201,8 @@ Public Class Form1
                     End If
                 End If
             Next
-            Aanvangsrij = Aanvangsrij + 1
-        Loop Until Aanvangsrij > 8
+            Kolomnummer = Kolomnummer + 1
+        Loop Until Kolomnummer > 8
     End Sub
     Public Sub Blok_Zoek(ByVal x1 As Integer, ByVal x2 As Integer)
         Dim S As String = ""
